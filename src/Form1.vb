@@ -1172,7 +1172,7 @@ Public Class Form1
         ElseIf mesiNo = 7 Then
             ' The date comes from the system clock. For example, feeding "カレー" on March 14 ends
             ' the line with "3月14日はカレー記念日".
-            Me.Label2.Text = "「この味がいいね」と俺が言ったから" & Month(Now) & "月" & Day(Now) & "日は" & todayfood & "記念日"
+            Me.Label2.Text = "「この味がいいね」と俺が言ったから" & Month(Now) & "月" & DateAndTime.Day(Now) & "日は" & todayfood & "記念日"
             Me.Timer6.Enabled = False
             Me.Timer7.Enabled = False
             Me.Timer3.Enabled = False

@@ -1,0 +1,91 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Xunit
+
+' The program works in the current folder, so no two tests may run at once.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Base of every test: a shown Form1 whose current folder is a new empty temp folder. Texts keeps
+''' every text that Label2 shows, in order.
+''' </summary>
+Public MustInherit Class FormTest
+    Implements IDisposable
+
+    Protected ReadOnly Folder As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
+    Private ReadOnly oldFolder As String = IO.Directory.GetCurrentDirectory()
+    Protected ReadOnly Pet As mypet.Form1
+    Protected ReadOnly Texts As New List(Of String)
+
+    Protected Sub New()
+        IO.Directory.CreateDirectory(Folder)
+        IO.Directory.SetCurrentDirectory(Folder)
+        Pet = New mypet.Form1()
+        Pet.Show()
+        AddHandler Pet.Label2.TextChanged, Sub() Texts.Add(Pet.Label2.Text)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Pet.Close()
+        IO.Directory.SetCurrentDirectory(oldFolder)
+        IO.Directory.Delete(Folder, True)
+    End Sub
+
+    ''' <summary>Runs the message loop, so that the timers tick, until done is true or time is up.</summary>
+    Protected Sub Pump(done As Func(Of Boolean), Optional seconds As Integer = 20)
+        Dim deadline = Now.AddSeconds(seconds)
+        Do Until done() OrElse Now > deadline
+            Application.DoEvents()
+            Threading.Thread.Sleep(1)
+        Loop
+    End Sub
+
+    ''' <summary>Writes a file as the program does: one line each, each ended by a line break.</summary>
+    Protected Shared Sub WriteLines(name As String, ParamArray lines As String())
+        IO.File.WriteAllText(name, String.Concat(lines.Select(Function(line) line & vbCrLf)))
+    End Sub
+End Class
+
+''' <summary>
+''' Answers the MsgBox and InputBox dialogs that Form1 opens, in turn, from a WinForms timer that
+''' ticks in the dialog's own message loop. An InputBox gets its answer typed and OK clicked; a
+''' MsgBox gets the button whose text is the answer. A dialog with no answer left is closed.
+''' Shown keeps the message of each dialog answered.
+''' </summary>
+Friend Class DialogAnswerer
+    Implements IDisposable
+
+    Private ReadOnly owner As Form
+    Private ReadOnly answers As Queue(Of String)
+    Private WithEvents ticker As New Timer With {.Interval = 200}
+    Friend ReadOnly Shown As New List(Of String)
+
+    Friend Sub New(owner As Form, ParamArray answers As String())
+        Me.owner = owner
+        Me.answers = New Queue(Of String)(answers)
+        ticker.Start()
+    End Sub
+
+    Private Sub Answer(sender As Object, e As EventArgs) Handles ticker.Tick
+        For Each dialog As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If dialog Is owner Then Continue For
+            Dim reply = If(answers.Count > 0, answers.Dequeue(), Nothing)
+            Dim box = dialog.Controls.OfType(Of TextBox)().FirstOrDefault()
+            If box IsNot Nothing Then
+                Shown.Add(dialog.Controls.OfType(Of Label)().First().Text)
+                box.Text = reply
+                reply = "OK"
+            Else
+                ' Mono's MessageBox paints its message itself, from this field.
+                Dim message = dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                Shown.Add(If(message Is Nothing, dialog.Text, CStr(message.GetValue(dialog))))
+            End If
+            Dim button = dialog.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text = reply)
+            If button Is Nothing Then dialog.Close() Else button.PerformClick()
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        ticker.Dispose()
+    End Sub
+End Class
