@@ -132,7 +132,6 @@ Public Class Form1
             ' Label3 shows the pet's name. Button4_Click restores it from petname.txt.
             Me.Label3.Text = Me.TextBox1.Text
             picNo = 1
-            Timer3.Enabled = True
             Me.TextBox1.Text = ""
             Me.Button6.Visible = False
 
@@ -153,6 +152,7 @@ Public Class Form1
             Me.Label2.Text = "へえ、お前の名前は" & name2 & "か。まあよろしくな"
             Me.Button1.Visible = True
             Timer1.Enabled = True
+            Timer3.Enabled = True
             Me.Button3.Visible = True
 
         End If

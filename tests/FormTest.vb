@@ -40,6 +40,27 @@ Public MustInherit Class FormTest
         Loop
     End Sub
 
+    ''' <summary>The seed line of each vocabulary file, as reset writes it.</summary>
+    Protected Shared ReadOnly Seeds As New Dictionary(Of String, String) From {
+        {"aisatu.txt", "あいさつ教えてくれよ"}, {"mono.txt", "ものの名前でも教えてくれよ"},
+        {"hito.txt", "人の名前教えてくれよ"}, {"place.txt", "場所教えろや"},
+        {"v.txt", "動作とかしたいから動詞教えろ。ただし連用形だぞ？"}, {"adj.txt", "修飾したいから形容詞教えてくれ"},
+        {"meigen.txt", "名言とか格言ってかっこいいよなあ。お前何か教えろよ"}, {"food.txt", "腹減ったＹＯ！何か食わせろＹＯ！"}}
+
+    ''' <summary>
+    ''' Writes the ten files of a saved pet ポチ and its user たろう: each vocabulary file holds its seed
+    ''' line, then the words taught for it.
+    ''' </summary>
+    Protected Shared Sub WriteFiles(Optional taught As Dictionary(Of String, String()) = Nothing)
+        IO.File.WriteAllText("petname.txt", "ポチ")
+        IO.File.WriteAllText("yourname.txt", "たろう")
+        For Each seed In Seeds
+            Dim words As String() = {}
+            If taught IsNot Nothing AndAlso taught.ContainsKey(seed.Key) Then words = taught(seed.Key)
+            WriteLines(seed.Key, {seed.Value}.Concat(words).ToArray())
+        Next
+    End Sub
+
     ''' <summary>Writes a file as the program does: one line each, each ended by a line break.</summary>
     Protected Shared Sub WriteLines(name As String, ParamArray lines As String())
         IO.File.WriteAllText(name, String.Concat(lines.Select(Function(line) line & vbCrLf)))
