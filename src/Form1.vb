@@ -21,7 +21,7 @@ Public Class Form1
     End Sub
 
     Public Function Split(ByVal Expression As String, Optional ByVal Delimiter As String = "vbCrLf", Optional ByVal Limit As Integer = -1, Optional ByVal Compare As CompareMethod = CompareMethod.Text) As String()
-
+        Return Strings.Split(Expression, Delimiter, Limit, Compare)
     End Function
     ''' <summary>
     ''' Reset. This overwrites all eight vocabulary files with seed prompts and starts the naming
@@ -452,9 +452,9 @@ Public Class Form1
             Loop
             FileClose(intFileNo)
             Randomize()
-            ' Int(UBound * Rnd) yields 0 to UBound-1. With only the seed line, UBound is 0, so
+            ' Int((UBound + 1) * Rnd) yields 0 to UBound. With only the seed line, UBound is 0, so
             ' index 0 (the seed prompt) is always picked and the prompt branch below runs.
-            name3 = aisatu(Int(UBound(aisatu) * Rnd))
+            name3 = aisatu(Int((UBound(aisatu) + 1) * Rnd))
 
             ' The seed prompt is shown as a request. A taught greeting is shown after the user's
             ' name with a greeting pose instead.
@@ -487,7 +487,7 @@ Public Class Form1
                 ii = ii + 1
             Loop
             Randomize()
-            hito1 = hito(Int(UBound(hito) * Rnd))
+            hito1 = hito(Int((UBound(hito) + 1) * Rnd))
             FileClose(intFileNo)
 
             intFileNo = FreeFile()
@@ -498,16 +498,16 @@ Public Class Form1
                 aisatu(i) = selected
                 i = i + 1
             Loop
-            hito2 = aisatu(Int(UBound(aisatu) * Rnd))
+            hito2 = aisatu(Int((UBound(aisatu) + 1) * Rnd))
             Randomize()
             FileClose(intFileNo)
 
             If hito1 = "人の名前教えてくれよ" Or hito2 = "人の名前教えてくれよ" Or hito1 = hito2 Then
                 Me.Label2.Text = "あしたはあしたのクソが出る"
             Else
-                ' relation is 0 to 3.
+                ' relation is 0 to 3. Both 0 and 1 take the first remark (2 in 4).
                 relation = Int(4 * Rnd)
-                If relation <= 0 Then
+                If relation <= 1 Then
                     Me.Label2.Text = hito1 & "と" & hito2 & "って付き合ってるらしいな。"
                 ElseIf relation = 2 Then
                     Me.Label2.Text = hito1 & "と" & hito2 & "が喧嘩してたぞ"
@@ -526,7 +526,7 @@ Public Class Form1
                 ii = ii + 1
             Loop
             Randomize()
-            hito1 = hito(Int(UBound(hito) * Rnd))
+            hito1 = hito(Int((UBound(hito) + 1) * Rnd))
             FileClose(intFileNo)
 
             intFileNo = FreeFile()
@@ -540,7 +540,7 @@ Public Class Form1
                 iii = iii + 1
             Loop
             Randomize()
-            name3 = v(Int(UBound(v) * Rnd))
+            name3 = v(Int((UBound(v) + 1) * Rnd))
             FileClose(intFileNo)
 
             intFileNo = FreeFile()
@@ -551,7 +551,7 @@ Public Class Form1
                 aisatu(i) = selected
                 i = i + 1
             Loop
-            place = aisatu(Int(UBound(aisatu) * Rnd))
+            place = aisatu(Int((UBound(aisatu) + 1) * Rnd))
             Randomize()
             FileClose(intFileNo)
 
@@ -572,7 +572,7 @@ Public Class Form1
                 ii = ii + 1
             Loop
             Randomize()
-            hito1 = hito(Int(UBound(hito) * Rnd))
+            hito1 = hito(Int((UBound(hito) + 1) * Rnd))
             FileClose(intFileNo)
 
             intFileNo = FreeFile()
@@ -584,7 +584,7 @@ Public Class Form1
                 i = i + 1
             Loop
 
-            name3 = aisatu(Int(UBound(aisatu) * Rnd))
+            name3 = aisatu(Int((UBound(aisatu) + 1) * Rnd))
             Randomize()
             FileClose(intFileNo)
 
@@ -608,7 +608,7 @@ Public Class Form1
                 i = i + 1
             Loop
             Randomize()
-            place = aisatu(Int(UBound(aisatu) * Rnd))
+            place = aisatu(Int((UBound(aisatu) + 1) * Rnd))
             FileClose(intFileNo)
 
             intFileNo = FreeFile()
@@ -620,7 +620,7 @@ Public Class Form1
                 ii = ii + 1
             Loop
             Randomize()
-            hito1 = hito(Int(UBound(hito) * Rnd))
+            hito1 = hito(Int((UBound(hito) + 1) * Rnd))
             FileClose(intFileNo)
 
             intFileNo = FreeFile()
@@ -632,7 +632,7 @@ Public Class Form1
                 iii = iii + 1
             Loop
             Randomize()
-            food = v(Int(UBound(v) * Rnd))
+            food = v(Int((UBound(v) + 1) * Rnd))
             FileClose(intFileNo)
 
             intFileNo = FreeFile()
@@ -646,7 +646,7 @@ Public Class Form1
                 iv = iv + 1
             Loop
             Randomize()
-            hito2 = hito(Int(UBound(hito) * Rnd))
+            hito2 = hito(Int((UBound(hito) + 1) * Rnd))
             FileClose(intFileNo)
 
             intFileNo = FreeFile()
@@ -658,7 +658,7 @@ Public Class Form1
                 vii = vii + 1
             Loop
             Randomize()
-            meigen = meigens(Int(UBound(meigens) * Rnd))
+            meigen = meigens(Int((UBound(meigens) + 1) * Rnd))
             FileClose(intFileNo)
 
             intFileNo = FreeFile()
@@ -670,7 +670,7 @@ Public Class Form1
                 ivi = ivi + 1
             Loop
             Randomize()
-            hito3 = hito(Int(UBound(hito) * Rnd))
+            hito3 = hito(Int((UBound(hito) + 1) * Rnd))
             FileClose(intFileNo)
 
             intFileNo = FreeFile()
@@ -682,7 +682,7 @@ Public Class Form1
                 ix = ix + 1
             Loop
             Randomize()
-            mono = monos(Int(UBound(monos) * Rnd))
+            mono = monos(Int((UBound(monos) + 1) * Rnd))
             FileClose(intFileNo)
 
             intFileNo = FreeFile()
@@ -694,7 +694,7 @@ Public Class Form1
                 x = x + 1
             Loop
             Randomize()
-            adj = adjs(Int(UBound(adjs) * Rnd))
+            adj = adjs(Int((UBound(adjs) + 1) * Rnd))
             FileClose(intFileNo)
 
 
@@ -729,7 +729,7 @@ Public Class Form1
             Loop
             FileClose(intFileNo)
             Randomize()
-            name3 = aisatu(Int(UBound(aisatu) * Rnd))
+            name3 = aisatu(Int((UBound(aisatu) + 1) * Rnd))
 
             If name3 = "ものの名前でも教えてくれよ" Then
                 Me.Label2.Text = name3
@@ -761,7 +761,7 @@ Public Class Form1
             Loop
             FileClose(intFileNo)
             Randomize()
-            name3 = aisatu(Int(UBound(aisatu) * Rnd))
+            name3 = aisatu(Int((UBound(aisatu) + 1) * Rnd))
 
             If name3 = "人の名前教えてくれよ" Then
                 Me.Label2.Text = name3
@@ -796,7 +796,7 @@ Public Class Form1
             Loop
             FileClose(intFileNo)
             Randomize()
-            name3 = aisatu(Int(UBound(aisatu) * Rnd))
+            name3 = aisatu(Int((UBound(aisatu) + 1) * Rnd))
 
             If name3 = "場所教えろや" Then
                 Me.Label2.Text = name3
@@ -830,7 +830,7 @@ Public Class Form1
             Loop
             FileClose(intFileNo)
             Randomize()
-            name3 = aisatu(Int(UBound(aisatu) * Rnd))
+            name3 = aisatu(Int((UBound(aisatu) + 1) * Rnd))
 
             If name3 = "動作とかしたいから動詞教えろ。ただし連用形だぞ？" Then
                 Me.Label2.Text = name3
@@ -862,7 +862,7 @@ Public Class Form1
             Loop
             FileClose(intFileNo)
             Randomize()
-            name3 = aisatu(Int(UBound(aisatu) * Rnd))
+            name3 = aisatu(Int((UBound(aisatu) + 1) * Rnd))
 
             If name3 = "修飾したいから形容詞教えてくれ" Then
                 Me.Label2.Text = name3
@@ -907,7 +907,7 @@ Public Class Form1
             Me.PictureBox7.Visible = False
             Me.Timer5.Enabled = True
             Randomize()
-            Me.Label2.Text = aisatu(Int(UBound(aisatu) * Rnd))
+            Me.Label2.Text = aisatu(Int((UBound(aisatu) + 1) * Rnd))
 
         ElseIf viii = 8 Then
             intFileNo = FreeFile()
@@ -921,7 +921,7 @@ Public Class Form1
             Loop
             FileClose(intFileNo)
             Randomize()
-            name3 = aisatu(Int(UBound(aisatu) * Rnd))
+            name3 = aisatu(Int((UBound(aisatu) + 1) * Rnd))
 
 
             If name3 = "腹減ったＹＯ！何か食わせろＹＯ！" Then
