@@ -6,29 +6,26 @@ Imports Xunit
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' Base of every test: a shown Form1 whose current folder is a new empty temp folder. Texts keeps
-''' every text that Label2 shows, in order.
+''' Base of every test: a shown Form1 whose current folder is a new empty temp folder.
 ''' </summary>
 Public MustInherit Class FormTest
     Implements IDisposable
 
-    Protected ReadOnly Folder As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
+    Private ReadOnly folder As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
     Private ReadOnly oldFolder As String = IO.Directory.GetCurrentDirectory()
     Protected ReadOnly Pet As mypet.Form1
-    Protected ReadOnly Texts As New List(Of String)
 
     Protected Sub New()
-        IO.Directory.CreateDirectory(Folder)
-        IO.Directory.SetCurrentDirectory(Folder)
+        IO.Directory.CreateDirectory(folder)
+        IO.Directory.SetCurrentDirectory(folder)
         Pet = New mypet.Form1()
         Pet.Show()
-        AddHandler Pet.Label2.TextChanged, Sub() Texts.Add(Pet.Label2.Text)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Pet.Close()
         IO.Directory.SetCurrentDirectory(oldFolder)
-        IO.Directory.Delete(Folder, True)
+        IO.Directory.Delete(folder, True)
     End Sub
 
     ''' <summary>Runs the message loop, so that the timers tick, until done is true or time is up.</summary>

@@ -51,11 +51,13 @@ Public Class TimerTests
     Public Sub StoryIsToldFromTaughtWords()
         Dim ticks = 0
         AddHandler Pet.Timer1.Tick, Sub() ticks += 1
+        Dim texts As New List(Of String)
+        AddHandler Pet.Label2.TextChanged, Sub() texts.Add(Pet.Label2.Text)
         WriteFiles(taught)
         ResumeFast()
         Pump(Function() ticks >= 150)
-        Assert.Contains("何か言葉教えてくれよ", Texts)
-        Assert.DoesNotContain("今から俺が昔話をしてやろう。", Texts)
+        Assert.Contains("何か言葉教えてくれよ", texts)
+        Assert.DoesNotContain("今から俺が昔話をしてやろう。", texts)
 
         taught("hito.txt") = {"太郎", "花子", "次郎", "三郎", "四郎", "五郎"}
         WriteFiles(taught)
@@ -63,10 +65,10 @@ Public Class TimerTests
         AddHandler Pet.Timer2.Tick, Sub() If Pet.Label2.Text.StartsWith("この昔話を通じて一言") Then resumed = Pet.Timer1.Enabled AndAlso Pet.Timer3.Enabled
         Pump(Function() resumed.HasValue, 60)
         Assert.True(resumed)
-        Dim ending = Texts.FindIndex(Function(line) line.StartsWith("この昔話を通じて一言"))
-        Assert.Equal(15, ending - Texts.LastIndexOf("今から俺が昔話をしてやろう。", ending))
-        Assert.Equal("めでたしめでたし", Texts(ending - 1))
-        Assert.Contains(Texts(ending), taught("meigen.txt").Select(Function(saying) "この昔話を通じて一言" & vbCrLf & saying))
+        Dim ending = texts.FindIndex(Function(line) line.StartsWith("この昔話を通じて一言"))
+        Assert.Equal(15, ending - texts.LastIndexOf("今から俺が昔話をしてやろう。", ending))
+        Assert.Equal("めでたしめでたし", texts(ending - 1))
+        Assert.Contains(texts(ending), taught("meigen.txt").Select(Function(saying) "この昔話を通じて一言" & vbCrLf & saying))
     End Sub
 
     <Fact>
