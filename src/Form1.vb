@@ -60,6 +60,9 @@ Public Class Form1
         Me.TextBox1.Text = ""
             comment = "今日から" & vbCrLf & "←こいつが貴方のペットです" & vbCrLf & "まず、名前を決めてあげてください"
         Me.Label1.Text = comment
+        Me.Label1.Visible = True
+        Me.Label2.Visible = False
+        Me.PictureBox2.Visible = False
             ' A suggested name is prefilled. Button6_Click rejects an empty box.
             Me.TextBox1.Text = "ジョセフィーヌ"
 
@@ -1337,6 +1340,7 @@ Public Class Form1
         ' frames. Button3_Click sets it to 1 before this timer starts.
         If gohanNo = 1 Then
             Me.PictureBox9.Visible = True
+            Me.PictureBox1.Visible = False
             Me.PictureBox3.Visible = False
             Me.PictureBox4.Visible = False
             Me.PictureBox5.Visible = False
@@ -1353,6 +1357,7 @@ Public Class Form1
 
         ElseIf gohanNo = 2 Then
             Me.PictureBox8.Visible = True
+            Me.PictureBox1.Visible = False
             Me.PictureBox9.Visible = False
             Me.PictureBox3.Visible = False
             Me.PictureBox4.Visible = False
