@@ -5,7 +5,7 @@
 ''' </summary>
 Public Class Form1
     Dim comment As String
-    Dim fName3, fName4, fName5, fName6, fName7, fName8, fName9, fName10, fName11 As String
+    Dim fName4, fName5, fName6, fName7, fName8, fName9, fName10, fName11 As String
     Dim intFileNo, picNo, mesiNo, gohanNo As Integer
     Dim place, hito1, hito2, food, hito3, meigen, mono, adj, todayfood As String
 
@@ -116,8 +116,7 @@ Public Class Form1
     ''' teaching and feeding enabled.
     ''' </summary>
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
-        Dim fname1, name1, fname2, name2 As String
-        Dim i, ii As Integer
+        Dim fname1, fname2, name2 As String
 
         If Me.TextBox1.Text = "" Then
             MsgBox("何か入力しろよ")
@@ -409,7 +408,7 @@ Public Class Form1
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        Dim selection, name, selected, selection2, name2, name3, name4, selected2, selected3, selected4 As String
+        Dim selection, name, selected, selection2, name2, name3, name4, selected2 As String
         Dim i, ii, iii, iv, yourname, ivi, vii, viii, ix, x As Integer
         Dim relation As Integer
         Dim hito(), aisatu(), monos(), v(), meigens() As String
