@@ -409,7 +409,7 @@ Public Class Form1
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Dim selection, name, selected, selection2, name2, name3, name4, selected2 As String
-        Dim i, ii, iii, iv, yourname, ivi, vii, viii, ix, x As Integer
+        Dim i, ii, iii, iv, remark, ivi, vii, topic, ix, x As Integer
         Dim relation As Integer
         Dim hito(), aisatu(), monos(), v(), meigens() As String
         Dim adjs() As String
@@ -438,11 +438,11 @@ Public Class Form1
 
 
         Randomize()
-        ' viii is 0 to 12. Values 0 and 1 both pick a greeting (2 in 13), and each other remark,
+        ' topic is 0 to 12. Values 0 and 1 both pick a greeting (2 in 13), and each other topic,
         ' including the story, has a 1 in 13 chance per tick.
-        viii = Int(13 * Rnd)
+        topic = Int(13 * Rnd)
 
-        If viii <= 1 Then
+        If topic <= 1 Then
             intFileNo = FreeFile()
             FileOpen(intFileNo, "aisatu.txt", OpenMode.Input)
             Do While Not EOF(intFileNo)
@@ -477,7 +477,7 @@ Public Class Form1
 
             End If
 
-        ElseIf viii = 12 Then
+        ElseIf topic = 12 Then
             intFileNo = FreeFile()
             ' hito.txt is read twice into separate arrays, so hito1 and hito2 are drawn
             ' independently. Identical picks fall to the stock line below.
@@ -518,7 +518,7 @@ Public Class Form1
                 End If
             End If
 
-        ElseIf viii = 11 Then
+        ElseIf topic = 11 Then
             intFileNo = FreeFile()
             FileOpen(intFileNo, "hito.txt", OpenMode.Input)
             Do While Not EOF(intFileNo)
@@ -564,7 +564,7 @@ Public Class Form1
 
             End If
 
-        ElseIf viii = 10 Then
+        ElseIf topic = 10 Then
             intFileNo = FreeFile()
             FileOpen(intFileNo, "hito.txt", OpenMode.Input)
             Do While Not EOF(intFileNo)
@@ -598,7 +598,7 @@ Public Class Form1
                 Me.Label2.Text = "昨日、" & hito1 & "に" & vbCrLf & "「" & name3 & "」" & vbCrLf & "って言われたぞ。"
             End If
 
-        ElseIf viii = 9 Then
+        ElseIf topic = 9 Then
             ' Each word is stored in a form field rather than a local, because Timer2_Tick reads
             ' them on later ticks to tell the story.
             intFileNo = FreeFile()
@@ -719,7 +719,7 @@ Public Class Form1
                 Me.Timer5.Enabled = False
             End If
 
-        ElseIf viii = 2 Then
+        ElseIf topic = 2 Then
             intFileNo = FreeFile()
             FileOpen(intFileNo, "mono.txt", OpenMode.Input)
             Do While Not EOF(intFileNo)
@@ -737,21 +737,21 @@ Public Class Form1
                 Me.Label2.Text = name3
             Else
                 Randomize()
-                ' yourname is 0 to 3. Both 0 and 1 take the first remark (2 in 4), and 2 and 3
+                ' remark is 0 to 3. Both 0 and 1 take the first remark (2 in 4), and 2 and 3
                 ' take 1 in 4 each.
-                yourname = Int(4 * Rnd)
+                remark = Int(4 * Rnd)
 
-                If yourname <= 1 Then
+                If remark <= 1 Then
                     Me.Label2.Text = name3 & "ってすごい？"
-                ElseIf yourname = 2 Then
+                ElseIf remark = 2 Then
                     Me.Label2.Text = name3 & "はいいよな。趣深いから。"
-                ElseIf yourname = 3 Then
+                ElseIf remark = 3 Then
                     Me.Label2.Text = name3 & "って臭いのか？"
                 End If
             End If
 
 
-        ElseIf viii = 3 Then
+        ElseIf topic = 3 Then
             intFileNo = FreeFile()
             FileOpen(intFileNo, "hito.txt", OpenMode.Input)
             Do While Not EOF(intFileNo)
@@ -769,24 +769,24 @@ Public Class Form1
                 Me.Label2.Text = name3
             Else
                 Randomize()
-                ' yourname is 0 to 5. The first remark takes 0 and 1 (2 in 6), and each other
+                ' remark is 0 to 5. The first remark takes 0 and 1 (2 in 6), and each other
                 ' remark takes 1 in 6.
-                yourname = Int(6 * Rnd)
+                remark = Int(6 * Rnd)
 
-                If yourname <= 1 Then
+                If remark <= 1 Then
                     Me.Label2.Text = name3 & "って" & name & "の友達か？"
-                ElseIf yourname = 2 Then
+                ElseIf remark = 2 Then
                     Me.Label2.Text = name3 & "って悪いやつか？"
-                ElseIf yourname = 3 Then
+                ElseIf remark = 3 Then
                     Me.Label2.Text = name3 & "ってもう死んだか？"
-                ElseIf yourname = 4 Then
+                ElseIf remark = 4 Then
                     Me.Label2.Text = name3 & "に昨日会ったぞ。"
-                ElseIf yourname = 5 Then
+                ElseIf remark = 5 Then
                     Me.Label2.Text = name3 & "って結構いいやつだな。"
                 End If
             End If
 
-        ElseIf viii = 4 Then
+        ElseIf topic = 4 Then
             intFileNo = FreeFile()
             FileOpen(intFileNo, "place.txt", OpenMode.Input)
             Do While Not EOF(intFileNo)
@@ -804,23 +804,23 @@ Public Class Form1
                 Me.Label2.Text = name3
             Else
                 Randomize()
-                ' yourname is 0 to 4. The first remark takes 0 and 1 (2 in 5), and each other
+                ' remark is 0 to 4. The first remark takes 0 and 1 (2 in 5), and each other
                 ' remark takes 1 in 5.
-                yourname = Int(5 * Rnd)
+                remark = Int(5 * Rnd)
 
-                If yourname <= 1 Then
+                If remark <= 1 Then
                     Me.Label2.Text = "たまには" & name3 & "に行きたいよな。"
-                ElseIf yourname = 2 Then
+                ElseIf remark = 2 Then
                     Me.Label2.Text = "昨日" & name3 & "に行ったぞ。"
-                ElseIf yourname = 3 Then
+                ElseIf remark = 3 Then
                     Me.Label2.Text = name3 & "っていいとこだな。"
-                ElseIf yourname = 4 Then
+                ElseIf remark = 4 Then
                     Me.Label2.Text = name3 & "はキムチ臭くてやだな。"
                 End If
             End If
 
 
-        ElseIf viii = 5 Then
+        ElseIf topic = 5 Then
             intFileNo = FreeFile()
             FileOpen(intFileNo, "v.txt", OpenMode.Input)
             Do While Not EOF(intFileNo)
@@ -839,20 +839,20 @@ Public Class Form1
             Else
                 Randomize()
                 ' The verb is followed by "て" or "たり", so it must be in 連用形 to read correctly.
-                yourname = Int(5 * Rnd)
+                remark = Int(5 * Rnd)
 
-                If yourname <= 1 Then
+                If remark <= 1 Then
                     Me.Label2.Text = name3 & "てぇ・・・。"
-                ElseIf yourname = 2 Then
+                ElseIf remark = 2 Then
                     Me.Label2.Text = name & "ってよく" & name3 & "たりするのか？"
-                ElseIf yourname = 3 Then
+                ElseIf remark = 3 Then
                     Me.Label2.Text = name & "は" & name3 & "たりするの好きか？"
-                ElseIf yourname = 4 Then
+                ElseIf remark = 4 Then
                     Me.Label2.Text = name3 & "てもいい？"
                 End If
             End If
 
-        ElseIf viii = 6 Then
+        ElseIf topic = 6 Then
             intFileNo = FreeFile()
             FileOpen(intFileNo, "adj.txt", OpenMode.Input)
             Do While Not EOF(intFileNo)
@@ -872,21 +872,21 @@ Public Class Form1
                 Randomize()
                 ' The adjective is followed by "よな", "ぞ", "こと" or "人", so it reads correctly in
                 ' its dictionary form.
-                yourname = Int(5 * Rnd)
+                remark = Int(5 * Rnd)
 
-                If yourname <= 1 Then
+                If remark <= 1 Then
                     Me.Label2.Text = petname & "はやっぱ" & name3 & "よな。"
 
-                ElseIf yourname = 2 Then
+                ElseIf remark = 2 Then
                     Me.Label2.Text = name & "って結構" & name3 & "ぞ。"
-                ElseIf yourname = 3 Then
+                ElseIf remark = 3 Then
                     Me.Label2.Text = name3 & "ことはいいことだな。"
-                ElseIf yourname = 4 Then
+                ElseIf remark = 4 Then
                     Me.Label2.Text = name3 & "人は好きか？"
                 End If
             End If
 
-        ElseIf viii = 7 Then
+        ElseIf topic = 7 Then
             intFileNo = FreeFile()
             FileOpen(intFileNo, "meigen.txt", OpenMode.Input)
             Do While Not EOF(intFileNo)
@@ -911,7 +911,7 @@ Public Class Form1
             Randomize()
             Me.Label2.Text = aisatu(Int((UBound(aisatu) + 1) * Rnd))
 
-        ElseIf viii = 8 Then
+        ElseIf topic = 8 Then
             intFileNo = FreeFile()
             FileOpen(intFileNo, "food.txt", OpenMode.Input)
             Do While Not EOF(intFileNo)
@@ -930,16 +930,16 @@ Public Class Form1
                 Me.Label2.Text = name3
             Else
                 Randomize()
-                ' yourname is 0 to 4. The first remark takes 0 and 1 (2 in 5).
-                yourname = Int(5 * Rnd)
+                ' remark is 0 to 4. The first remark takes 0 and 1 (2 in 5).
+                remark = Int(5 * Rnd)
 
-                If yourname <= 1 Then
+                If remark <= 1 Then
                     Me.Label2.Text = name3 & "の味が忘れられないぜ。"
-                ElseIf yourname = 2 Then
+                ElseIf remark = 2 Then
                     Me.Label2.Text = name3 & "とかまた食べたいなあ。"
-                ElseIf yourname = 3 Then
+                ElseIf remark = 3 Then
                     Me.Label2.Text = name3 & "よりうまいもんが食いたい。"
-                ElseIf yourname = 4 Then
+                ElseIf remark = 4 Then
                     Me.Label2.Text = name3 & "は" & name & "もよく食べるのか？"
                 End If
             End If
@@ -956,7 +956,7 @@ Public Class Form1
     ''' </summary>
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Dim fName As String
-        Dim yourname As String
+        Dim selection As String
 
         Dim fName2 As String
         Dim petname As String
@@ -990,8 +990,8 @@ Public Class Form1
         intFileNo = FreeFile()
         FileOpen(intFileNo, "petname.txt", OpenMode.Input)
         Do While Not EOF(intFileNo)
-            yourname = LineInput(intFileNo)
-            petname = yourname
+            selection = LineInput(intFileNo)
+            petname = selection
         Loop
         FileClose(intFileNo)
 
