@@ -116,15 +116,14 @@ Public Class Form1
     ''' teaching and feeding enabled.
     ''' </summary>
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
-        Dim fname1, fname2, name2 As String
+        Dim name2 As String
 
         If Me.TextBox1.Text = "" Then
             MsgBox("何か入力しろよ")
         Else
-            fname1 = "petname.txt"
             ' The name is written with no line break. Readers loop to EOF and keep the last line,
             ' which is this one.
-            FileOpen(1, fname1, OpenMode.Output)
+            FileOpen(1, "petname.txt", OpenMode.Output)
             Print(1, Me.TextBox1.Text)
             FileClose(1)
             Me.Label1.Visible = False
@@ -147,8 +146,7 @@ Public Class Form1
                 name2 = InputBox("あなたの名前は？")
             End If
 
-            fname2 = "yourname.txt"
-            FileOpen(2, fname2, OpenMode.Output)
+            FileOpen(2, "yourname.txt", OpenMode.Output)
             Print(2, name2)
             FileClose(2)
             Me.Label2.Text = "へえ、お前の名前は" & name2 & "か。まあよろしくな"
@@ -955,34 +953,12 @@ Public Class Form1
     ''' restores the pet's name and the idle state.
     ''' </summary>
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        Dim fName As String
         Dim selection As String
-
-        Dim fName2 As String
         Dim petname As String
 
-        Dim fName4 As String
-        Dim fName5 As String
-        Dim fName6 As String
-        Dim fName7 As String
-        Dim fName8 As String
-        Dim fName9 As String
-        Dim fName10 As String
-        Dim fName11 As String
-
-        fName = "yourname.txt"
-        fName2 = "petname.txt"
-        fName4 = "aisatu.txt"
-        fName5 = "mono.txt"
-        fName6 = "hito.txt"
-        fName7 = "place.txt"
-        fName8 = "v.txt"
-        fName9 = "adj.txt"
-        fName10 = "meigen.txt"
-        fName11 = "food.txt"
         ' Dir returns an empty string for a missing file. All ten files must exist, because
         ' Timer1_Tick opens them for input without checking.
-        If Dir(fName) = "" Or Dir(fName2) = "" Or Dir(fName4) = "" Or Dir(fName5) = "" Or Dir(fName6) = "" Or Dir(fName7) = "" Or Dir(fName8) = "" Or Dir(fName9) = "" Or Dir(fName10) = "" Or Dir(fName11) = "" Then
+        If Dir("yourname.txt") = "" Or Dir("petname.txt") = "" Or Dir("aisatu.txt") = "" Or Dir("mono.txt") = "" Or Dir("hito.txt") = "" Or Dir("place.txt") = "" Or Dir("v.txt") = "" Or Dir("adj.txt") = "" Or Dir("meigen.txt") = "" Or Dir("food.txt") = "" Then
             MsgBox("ファイルがありません。初期化して始めてください。")
             Exit Sub
         End If
